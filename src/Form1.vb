@@ -57,7 +57,9 @@ Public Class Form1
             DirInfo.Create()
         Else
             For Each Datei As String In My.Computer.FileSystem.GetFiles(StartPfad & "\TempDaten", FileIO.SearchOption.SearchAllSubDirectories, "*.*")
-                My.Computer.FileSystem.DeleteFile(Datei, Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+                ' The one-argument form deletes permanently with error dialogs only, as the three-argument
+                ' form asks; under Mono the latter deletes a folder of that name instead.
+                My.Computer.FileSystem.DeleteFile(Datei)
             Next
         End If
     End Sub
