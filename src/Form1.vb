@@ -112,17 +112,20 @@ Public Class Form1
         Dim Data() As String
 
         Eintraege.Clear()
-        Do
-            line = sr.ReadLine()
-            If line Is Nothing Then Exit Do
-            If line = "" Then Continue Do
-            If line(0) = ";" Then Continue Do
-            Data = line.Split(",")
-            If Data.GetLength(0) < 3 Then Continue Do
-            Eintraege.Add(New Eintrag(Data, Seperator))
-            anzPois = anzPois + 1
-        Loop
-        sr.Close()
+        Try
+            Do
+                line = sr.ReadLine()
+                If line Is Nothing Then Exit Do
+                If line = "" Then Continue Do
+                If line(0) = ";" Then Continue Do
+                Data = line.Split(",")
+                If Data.GetLength(0) < 3 Then Continue Do
+                Eintraege.Add(New Eintrag(Data, Seperator))
+                anzPois = anzPois + 1
+            Loop
+        Finally
+            sr.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -148,8 +151,7 @@ Public Class Form1
     ''' <summary>
     ''' One record is: name, entry text, a fixed creator string, six empty strings (12 bytes), 8
     ''' zero bytes, longitude, latitude, longitude and latitude again (32 bytes), then 16 zero
-    ''' bytes. Any write error is caught here, so the loop in Schreibe_Dat goes on with the next
-    ''' entry.
+    ''' bytes. Any write error is shown here and passed on, so Schreibe_Dat stops and copies nothing.
     ''' </summary>
     Public Sub Schreibe_Eintrag(ByVal E As Eintrag, ByVal Name As String, ByVal F As System.IO.FileStream)
         Try
@@ -170,6 +172,7 @@ Public Class Form1
             For I As Integer = 1 To 16 : F.WriteByte(0) : Next
         Catch
             MessageBox.Show("Fehler beim Schreiben in ")
+            Throw
         End Try
     End Sub
 
@@ -196,10 +199,13 @@ Public Class Form1
         Else
             F = New System.IO.FileStream(StartPfad & "\TempDaten\" & Name & ".dat", IO.FileMode.Create)
         End If
-        For Each E As Eintrag In Eintraege
-            Schreibe_Eintrag(E, Name, F)
-        Next
-        F.Close()
+        Try
+            For Each E As Eintrag In Eintraege
+                Schreibe_Eintrag(E, Name, F)
+            Next
+        Finally
+            F.Close()
+        End Try
         If done = False Then
             If CBUebertragen.Checked Then
                 ' The device folder text is joined directly to the file name, so it must end with
@@ -301,6 +307,10 @@ Public Class Form1
                 Rapi.Dispose()
             End If
         Catch ex As Exception
+            If Rapi IsNot Nothing AndAlso Rapi.Connected Then
+                Rapi.Disconnect()
+                Rapi.Dispose()
+            End If
             MessageBox.Show(ex.Message, "Fehler", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             GB1.Enabled = True
