@@ -179,7 +179,7 @@ Public Class Form1
     Private Sub Schreibe_Dat(ByVal Datei As String)
         Dim F As System.IO.FileStream
         Dim Name As String
-        Dim done As Boolean
+        Dim Sammelausgabe As Boolean
 
         Name = Datei
         ' With an empty extension, ChangeExtension keeps the final period, so "A_Blitzer.asc"
@@ -188,14 +188,14 @@ Public Class Form1
         Name = Name.Substring(0, Name.Length - 1)
 
         ' Sammelausgabe ?
-        done = False
+        Sammelausgabe = False
         ' In combined mode any file whose name contains "blitzer" in any letter case is appended
         ' to one Blitzer.dat. That file is not copied here but once after all files in
         ' BSchritt2_Click. Other files get their own .dat, overwritten with Create.
         If CBAlleBlitzerInEineDatei.Checked And Name.ToUpper.IndexOf("BLITZER") >= 0 Then
             Name = "Blitzer"
             F = New System.IO.FileStream(StartPfad & "\TempDaten\" & Name & ".dat", IO.FileMode.Append)
-            done = True
+            Sammelausgabe = True
         Else
             F = New System.IO.FileStream(StartPfad & "\TempDaten\" & Name & ".dat", IO.FileMode.Create)
         End If
@@ -206,7 +206,7 @@ Public Class Form1
         Finally
             F.Close()
         End Try
-        If done = False Then
+        If Sammelausgabe = False Then
             If CBUebertragen.Checked Then
                 ' The device folder text is joined directly to the file name, so it must end with
                 ' a path separator. Rapi exists and is connected only when transfer is checked,
